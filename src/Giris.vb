@@ -166,7 +166,7 @@ Module Giris
                 End If
             Next
 
-            streamWriter = New StreamWriter("KBS_Lokal.exe.config")
+            streamWriter = New StreamWriter(String.Format("{0}\KBS_Lokal.exe.config", glbPrgAdres))
             ' The whole file is replaced by the DataSet's own XML rendering. Anything the DataSet
             ' did not infer from the original is not written back.
             streamWriter.Write(dataSet.GetXml)
@@ -210,8 +210,10 @@ ErrLabel:
         End Try
 
         ' The main window reference is released after the message loop ends so the forced
-        ' collection below can reclaim it.
+        ' collection below can reclaim it. The About box is disposed, which stops its scroller
+        ' thread, so the process can end.
         dAnaSayfa = Nothing
+        If Not IsNothing(dHakkinda) Then dHakkinda.Dispose()
 
         ' This forces a collection once the window and its resources are no longer referenced,
         ' just before the process exits.

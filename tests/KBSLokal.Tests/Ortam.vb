@@ -1,0 +1,64 @@
+Imports System.Reflection
+
+''' <summary>
+''' Test helpers: the program started in a copy of its output folder, and a closer for the message
+''' boxes and dialogs that the code under test opens.
+''' </summary>
+Public Class ProgramOrtami
+    Public Const Port As Integer = 8091
+    Public Shared ReadOnly Klasor As String = Path.Combine(Path.GetTempPath(), "kbs_test_" & Process.GetCurrentProcess().Id)
+    Public Shared AnaBaslik As String
+
+    Public Sub New()
+        Dim kaynak As String = AppDomain.CurrentDomain.BaseDirectory
+        Directory.CreateDirectory(Path.Combine(Klasor, "XML"))
+        File.Copy(Path.Combine(kaynak, "KBS_Lokal.exe.config"), Path.Combine(Klasor, "KBS_Lokal.exe.config"), True)
+        File.Copy(Path.Combine(kaynak, "XML", "KayitSema.xsd"), Path.Combine(Klasor, "XML", "KayitSema.xsd"), True)
+        Directory.SetCurrentDirectory(Klasor)
+        AnaBaslik = ProgramiBaslat()
+    End Sub
+
+    ''' <summary>Runs Giris.Main, closes its main window once shown, and returns that window's title.</summary>
+    Public Shared Function ProgramiBaslat() As String
+        Dim baslik As String = Nothing
+        Kapatarak(AddressOf Giris.Main, Sub(f)
+                                            If TypeOf f Is AnaSayfa Then baslik = f.Text : f.Close()
+                                        End Sub)
+        Return baslik
+    End Function
+
+    ''' <summary>
+    ''' Runs is on this thread. A timer closes each message box that opens (its text is returned) and
+    ''' hands every other form that is shown to formda, once.
+    ''' </summary>
+    Public Shared Function Kapatarak(ByVal is As Action, Optional ByVal formda As Action(Of Form) = Nothing) As List(Of String)
+        Dim mesajlar As New List(Of String)
+        Dim gorulen As New List(Of Form)
+        Dim metin As FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic).GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+        Dim zaman As New Timer With {.Interval = 50}
+        AddHandler zaman.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       If f.GetType() Is metin.DeclaringType Then
+                                           mesajlar.Add(CStr(metin.GetValue(f)))
+                                           f.Close()
+                                       ElseIf f.Visible AndAlso Not gorulen.Contains(f) Then
+                                           gorulen.Add(f)
+                                           If formda IsNot Nothing Then formda(f)
+                                       End If
+                                   Next
+                               End Sub
+        zaman.Start()
+        Try
+            is()
+        Finally
+            zaman.Stop()
+            zaman.Dispose()
+        End Try
+        Return mesajlar
+    End Function
+End Class
+
+<CollectionDefinition("Program")>
+Public Class ProgramKoleksiyonu
+    Implements ICollectionFixture(Of ProgramOrtami)
+End Class
