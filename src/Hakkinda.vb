@@ -11,10 +11,12 @@ Public Class Hakkinda
     End Sub
 
     ''' <summary>
-    ''' Closing is cancelled and the form is hidden, so the instance can be shown again.
+    ''' Closing is cancelled and the form is hidden, so the one instance can be shown again. Mono
+    ''' raises Closing once more after the hidden dialog's loop ends; that one is let through, since
+    ''' only a finished close re-enables the windows ShowDialog disabled.
     ''' </summary>
     Private Sub frmClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        e.Cancel = True
+        e.Cancel = Me.Visible
         Me.Hide()
     End Sub
 

@@ -178,7 +178,9 @@ Public Class XML_Kontrol
             Dim Context As New System.Xml.XmlParserContext(Nothing, Nothing, "", System.Xml.XmlSpace.Default)
             ' The serialized InnerXml of Doc is validated, not the file's original bytes.
             Dim xmlNodeReader As New System.Xml.XmlValidatingReader(Doc.InnerXml, System.Xml.XmlNodeType.Document, Context)
-            xmlNodeReader.XmlResolver = Nothing
+            ' With no resolver at all the reader also skips the schemas added below, so it gets one
+            ' that knows no addresses: nothing outside is fetched.
+            xmlNodeReader.XmlResolver = New System.Xml.Resolvers.XmlPreloadedResolver(System.Xml.Resolvers.XmlKnownDtds.None)
 
             Dim resolver As New System.Xml.XmlUrlResolver
             Dim xmlSchemaCollection As New System.Xml.Schema.XmlSchemaCollection()

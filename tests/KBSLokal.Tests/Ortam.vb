@@ -1,13 +1,13 @@
 Imports System.Reflection
 
 ''' <summary>
-''' Test helpers: the program started in a copy of its output folder, and a closer for the message
-''' boxes and dialogs that the code under test opens.
+''' Test helpers: the program started in a copy of its output folder, the service stand-in, and a
+''' closer for the message boxes and dialogs that the code under test opens.
 ''' </summary>
 Public Class ProgramOrtami
     Public Const Port As Integer = 8091
+    Public Const ServisAdresi As String = "http://localhost:8091/KBS_Tesis/WEBSERVIS/KBSUP.asmx"
     Public Shared ReadOnly Klasor As String = Path.Combine(Path.GetTempPath(), "kbs_test_" & Process.GetCurrentProcess().Id)
-    Public Shared AnaBaslik As String
 
     Public Sub New()
         Dim kaynak As String = AppDomain.CurrentDomain.BaseDirectory
@@ -15,8 +15,22 @@ Public Class ProgramOrtami
         File.Copy(Path.Combine(kaynak, "KBS_Lokal.exe.config"), Path.Combine(Klasor, "KBS_Lokal.exe.config"), True)
         File.Copy(Path.Combine(kaynak, "XML", "KayitSema.xsd"), Path.Combine(Klasor, "XML", "KayitSema.xsd"), True)
         Directory.SetCurrentDirectory(Klasor)
-        AnaBaslik = ProgramiBaslat()
+        ProgramiBaslat()
+        KBSServis.Sunucu.Baslat(Port)
+        Giris.SetConfigValue("WebServis", ServisAdresi)
+        Giris.glbTesisKodu = "1234567"
     End Sub
+
+    Public Shared Function Veri(ByVal ad As String) As String
+        Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Veri", ad)
+    End Function
+
+    ''' <summary>The sample guest list: two guests of facility 1234567.</summary>
+    Public Shared Function OrnekBelge() As Xml.XmlDocument
+        Dim doc As New Xml.XmlDocument
+        doc.Load(Veri("Misafir.xml"))
+        Return doc
+    End Function
 
     ''' <summary>Runs Giris.Main, closes its main window once shown, and returns that window's title.</summary>
     Public Shared Function ProgramiBaslat() As String
@@ -28,20 +42,21 @@ Public Class ProgramOrtami
     End Function
 
     ''' <summary>
-    ''' Runs is on this thread. A timer closes each message box that opens (its text is returned) and
-    ''' hands every other form that is shown to formda, once.
+    ''' Runs islem on this thread. A timer closes each message box that opens (its text is returned)
+    ''' and hands every other form that is shown to formda, once.
     ''' </summary>
-    Public Shared Function Kapatarak(ByVal is As Action, Optional ByVal formda As Action(Of Form) = Nothing) As List(Of String)
+    Public Shared Function Kapatarak(ByVal islem As Action, Optional ByVal formda As Action(Of Form) = Nothing) As List(Of String)
         Dim mesajlar As New List(Of String)
         Dim gorulen As New List(Of Form)
         Dim metin As FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic).GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim zaman As New Timer With {.Interval = 50}
         AddHandler zaman.Tick, Sub()
                                    For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                       If f.GetType() Is metin.DeclaringType Then
+                                       If Not f.Visible Then
+                                       ElseIf f.GetType() Is metin.DeclaringType Then
                                            mesajlar.Add(CStr(metin.GetValue(f)))
                                            f.Close()
-                                       ElseIf f.Visible AndAlso Not gorulen.Contains(f) Then
+                                       ElseIf Not gorulen.Contains(f) Then
                                            gorulen.Add(f)
                                            If formda IsNot Nothing Then formda(f)
                                        End If
@@ -49,7 +64,7 @@ Public Class ProgramOrtami
                                End Sub
         zaman.Start()
         Try
-            is()
+            islem()
         Finally
             zaman.Stop()
             zaman.Dispose()
