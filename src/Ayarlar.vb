@@ -60,9 +60,10 @@ Partial Public Class Ayarlar
     End Sub
 
     Private Sub frm_Closing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles MyBase.Closing
-        ' Cancelling the close keeps this instance alive and only hides it, so every Close() call
-        ' here hides the form and its field and button state carry over to the next showing.
-        e.Cancel = True
+        ' Every Close() call here only hides the form, and its field and button state carry over to
+        ' the next showing. A modal close (which does not dispose it either) is let through, so the
+        ' windows ShowDialog disabled are enabled again.
+        e.Cancel = Not Me.Modal
         Me.Hide()
     End Sub
 

@@ -49,12 +49,12 @@ Partial Class Hakkinda
         Me.Kayar.KaymaYonu = KBS_Lokal.pnlKayarYazi.KaymaYonuEnum.Sola
         Me.Kayar.Location = New System.Drawing.Point(8, 84)
         Me.Kayar.Name = "Kayar"
-        Me.Kayar.Size = New System.Drawing.Size(424, 36)
+        Me.Kayar.Size = New System.Drawing.Size(424, 32)
         '
         'tusCikis
         '
         Me.tusCikis.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.tusCikis.Location = New System.Drawing.Point(180, 132)
+        Me.tusCikis.Location = New System.Drawing.Point(180, 128)
         Me.tusCikis.Name = "tusCikis"
         Me.tusCikis.Size = New System.Drawing.Size(80, 29)
         Me.tusCikis.TabIndex = 0
@@ -64,7 +64,7 @@ Partial Class Hakkinda
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
         Me.CancelButton = Me.tusCikis
-        Me.ClientSize = New System.Drawing.Size(440, 172)
+        Me.ClientSize = New System.Drawing.Size(440, 168)
         Me.Controls.AddRange(New System.Windows.Forms.Control() {Me.lblBaslik, Me.lblSurum, Me.Kayar, Me.tusCikis})
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.MaximizeBox = False

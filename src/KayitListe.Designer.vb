@@ -45,12 +45,12 @@ Partial Class KayitListe
         Me.Liste.Name = "Liste"
         Me.Liste.ReadOnly = True
         Me.Liste.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
-        Me.Liste.Size = New System.Drawing.Size(744, 288)
+        Me.Liste.Size = New System.Drawing.Size(744, 240)
         Me.Liste.TabIndex = 0
         '
         'tusEkle
         '
-        Me.tusEkle.Location = New System.Drawing.Point(8, 304)
+        Me.tusEkle.Location = New System.Drawing.Point(8, 256)
         Me.tusEkle.Name = "tusEkle"
         Me.tusEkle.Size = New System.Drawing.Size(80, 29)
         Me.tusEkle.TabIndex = 1
@@ -58,7 +58,7 @@ Partial Class KayitListe
         '
         'tusDuzelt
         '
-        Me.tusDuzelt.Location = New System.Drawing.Point(96, 304)
+        Me.tusDuzelt.Location = New System.Drawing.Point(96, 256)
         Me.tusDuzelt.Name = "tusDuzelt"
         Me.tusDuzelt.Size = New System.Drawing.Size(80, 29)
         Me.tusDuzelt.TabIndex = 2
@@ -66,7 +66,7 @@ Partial Class KayitListe
         '
         'tusSil
         '
-        Me.tusSil.Location = New System.Drawing.Point(184, 304)
+        Me.tusSil.Location = New System.Drawing.Point(184, 256)
         Me.tusSil.Name = "tusSil"
         Me.tusSil.Size = New System.Drawing.Size(80, 29)
         Me.tusSil.TabIndex = 3
@@ -74,14 +74,14 @@ Partial Class KayitListe
         '
         'lblSifre
         '
-        Me.lblSifre.Location = New System.Drawing.Point(304, 310)
+        Me.lblSifre.Location = New System.Drawing.Point(304, 262)
         Me.lblSifre.Name = "lblSifre"
         Me.lblSifre.Size = New System.Drawing.Size(48, 20)
         Me.lblSifre.Text = "Şifre :"
         '
         'Sifre
         '
-        Me.Sifre.Location = New System.Drawing.Point(352, 308)
+        Me.Sifre.Location = New System.Drawing.Point(352, 260)
         Me.Sifre.Name = "Sifre"
         Me.Sifre.PasswordChar = "*"c
         Me.Sifre.Size = New System.Drawing.Size(136, 20)
@@ -89,7 +89,7 @@ Partial Class KayitListe
         '
         'tusGonder
         '
-        Me.tusGonder.Location = New System.Drawing.Point(496, 304)
+        Me.tusGonder.Location = New System.Drawing.Point(496, 256)
         Me.tusGonder.Name = "tusGonder"
         Me.tusGonder.Size = New System.Drawing.Size(80, 29)
         Me.tusGonder.TabIndex = 5
@@ -98,7 +98,7 @@ Partial Class KayitListe
         'tusCikis
         '
         Me.tusCikis.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.tusCikis.Location = New System.Drawing.Point(672, 304)
+        Me.tusCikis.Location = New System.Drawing.Point(672, 256)
         Me.tusCikis.Name = "tusCikis"
         Me.tusCikis.Size = New System.Drawing.Size(80, 29)
         Me.tusCikis.TabIndex = 6
@@ -107,12 +107,12 @@ Partial Class KayitListe
         'Hatalar
         '
         Me.Hatalar.Font = New System.Drawing.Font("Courier New", 8.25!)
-        Me.Hatalar.Location = New System.Drawing.Point(8, 344)
+        Me.Hatalar.Location = New System.Drawing.Point(8, 296)
         Me.Hatalar.Multiline = True
         Me.Hatalar.Name = "Hatalar"
         Me.Hatalar.ReadOnly = True
         Me.Hatalar.ScrollBars = System.Windows.Forms.ScrollBars.Both
-        Me.Hatalar.Size = New System.Drawing.Size(744, 112)
+        Me.Hatalar.Size = New System.Drawing.Size(744, 160)
         Me.Hatalar.TabIndex = 7
         Me.Hatalar.WordWrap = False
         '

@@ -36,12 +36,12 @@ Public Class KayitListe
     End Function
 
     ''' <summary>
-    ''' Closing is cancelled and the form is hidden, so the one instance can be shown again. Mono
-    ''' raises Closing once more after the hidden dialog's loop ends; that one is let through, since
-    ''' only a finished close re-enables the windows ShowDialog disabled.
+    ''' The form is hidden, never disposed, so the one instance can be shown again. A modal close
+    ''' only hides the form anyway, and is let through: Mono re-enables the windows ShowDialog
+    ''' disabled only when the close completes.
     ''' </summary>
     Private Sub frmClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        e.Cancel = Me.Visible
+        e.Cancel = Not Me.Modal
         Me.Hide()
     End Sub
 

@@ -23,11 +23,11 @@ Public Class TesisKod
     End Function
 
     ''' <summary>
-    ''' Closing is cancelled and the form is hidden, so Close only hides this instance and it can be
-    ''' shown again.
+    ''' The form is hidden, so Close only hides this instance and it can be shown again. A modal close
+    ''' (which does not dispose it either) is let through, so the windows ShowDialog disabled are enabled again.
     ''' </summary>
     Private Sub frmClosing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
-        e.Cancel = True
+        e.Cancel = Not Me.Modal
         Me.Hide()
     End Sub
 

@@ -3,9 +3,7 @@ Public Class GirisTests
 
     <Fact>
     Public Sub Baslangic_AnaPencereSurumleVeKodTablolariDolu()
-        Dim baslik As String = ProgramOrtami.ProgramiBaslat()
-
-        Assert.EndsWith("(1.0.0)", baslik)
+        Assert.EndsWith("(1.0.0)", ProgramOrtami.AnaBaslik)
         Assert.Equal("TÜRKİYE", Giris.glbUlkeler.Ulke.FindByKod("TC")("Adi"))
         Assert.Equal(5, Giris.glbUlkeler.KimlikBelgesiTuru.Rows.Count)
         Assert.Equal(Directory.GetCurrentDirectory(), Giris.glbPrgAdres)

@@ -7,6 +7,7 @@ Imports System.Reflection
 Public Class ProgramOrtami
     Public Const Port As Integer = 8091
     Public Const ServisAdresi As String = "http://localhost:8091/KBS_Tesis/WEBSERVIS/KBSUP.asmx"
+    Public Shared AnaBaslik As String
     Public Shared ReadOnly Klasor As String = Path.Combine(Path.GetTempPath(), "kbs_test_" & Process.GetCurrentProcess().Id)
 
     Public Sub New()
@@ -15,7 +16,10 @@ Public Class ProgramOrtami
         File.Copy(Path.Combine(kaynak, "KBS_Lokal.exe.config"), Path.Combine(Klasor, "KBS_Lokal.exe.config"), True)
         File.Copy(Path.Combine(kaynak, "XML", "KayitSema.xsd"), Path.Combine(Klasor, "XML", "KayitSema.xsd"), True)
         Directory.SetCurrentDirectory(Klasor)
-        ProgramiBaslat()
+        AnaBaslik = ProgramiBaslat()
+        ' Under a test runner's application domain, Mono's web services replace the settings
+        ' reader on their first use, so the forms that read settings when built are built first.
+        Dim ayarlar As Form = Giris.PAYARLAR, hakkinda As Form = Giris.PHAKKINDA
         KBSServis.Sunucu.Baslat(Port)
         Giris.SetConfigValue("WebServis", ServisAdresi)
         Giris.glbTesisKodu = "1234567"
@@ -43,11 +47,13 @@ Public Class ProgramOrtami
 
     ''' <summary>
     ''' Runs islem on this thread. A timer closes each message box that opens (its text is returned)
-    ''' and hands every other form that is shown to formda, once.
+    ''' and hands every other form that is shown to formda, once, outside the tick (Mono's timer does
+    ''' not tick again while its handler runs), then closes that form if it is still open.
     ''' </summary>
     Public Shared Function Kapatarak(ByVal islem As Action, Optional ByVal formda As Action(Of Form) = Nothing) As List(Of String)
         Dim mesajlar As New List(Of String)
         Dim gorulen As New List(Of Form)
+        Dim hata As Exception = Nothing
         Dim metin As FieldInfo = GetType(MessageBox).GetNestedType("MessageBoxForm", BindingFlags.NonPublic).GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim zaman As New Timer With {.Interval = 50}
         AddHandler zaman.Tick, Sub()
@@ -58,7 +64,14 @@ Public Class ProgramOrtami
                                            f.Close()
                                        ElseIf Not gorulen.Contains(f) Then
                                            gorulen.Add(f)
-                                           If formda IsNot Nothing Then formda(f)
+                                           If formda IsNot Nothing Then f.BeginInvoke(New Action(Sub()
+                                                                                                Try
+                                                                                                    formda(f)
+                                                                                                Catch ex As Exception
+                                                                                                    hata = ex
+                                                                                                End Try
+                                                                                                If f.Visible Then f.Close()
+                                                                                            End Sub))
                                        End If
                                    Next
                                End Sub
@@ -69,6 +82,7 @@ Public Class ProgramOrtami
             zaman.Stop()
             zaman.Dispose()
         End Try
+        If hata IsNot Nothing Then Throw New Exception("formda: " & hata.Message, hata)
         Return mesajlar
     End Function
 End Class
