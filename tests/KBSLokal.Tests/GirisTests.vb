@@ -1,3 +1,7 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>The start, the settings file, the facility code, the About box and the exit.</summary>
 <Collection("Program")>
 Public Class GirisTests
 
@@ -7,6 +11,84 @@ Public Class GirisTests
         Assert.Equal("TÜRKİYE", Giris.glbUlkeler.Ulke.FindByKod("TC")("Adi"))
         Assert.Equal(5, Giris.glbUlkeler.KimlikBelgesiTuru.Rows.Count)
         Assert.Equal(Directory.GetCurrentDirectory(), Giris.glbPrgAdres)
+    End Sub
+
+    <Fact>
+    Public Sub Ayar_YazilanProgramKlasorundekiDosyadanOkunur()
+        Dim baska As String = Path.Combine(ProgramOrtami.Klasor, "XML")
+        Try
+            Directory.SetCurrentDirectory(baska)
+            Assert.True(Giris.SetConfigValue("WebAdres", "http://localhost:8091/web/"))
+        Finally
+            Directory.SetCurrentDirectory(ProgramOrtami.Klasor)
+        End Try
+
+        Assert.False(File.Exists(Path.Combine(baska, "KBS_Lokal.exe.config")))
+        Assert.Equal("http://localhost:8091/web/", Giris.GetConfigValue("WebAdres"))
+        Assert.Equal("1.0.0", Giris.GetConfigValue("etkSurumNo.Text"))
+        Assert.Equal("", Giris.GetConfigValue("Yok"))
+        Assert.False(Giris.SetConfigValue("Yok", "1"))
+    End Sub
+
+    <Fact>
+    Public Sub TesisKoduYoksaGonderimMenuleriAcilmaz()
+        Dim ana As New AnaSayfa
+        Dim acilan As New List(Of Form)
+        Giris.glbTesisKodu = "   "
+        Try
+            Dim mesajlar As List(Of String) = ProgramOrtami.Kapatarak(Sub()
+                                                                          ana.menuXML.PerformClick()
+                                                                          ana.menuXLS.PerformClick()
+                                                                          ana.menuManuel.PerformClick()
+                                                                      End Sub, AddressOf acilan.Add)
+            Assert.Equal(3, mesajlar.Count)
+            Assert.All(mesajlar, Sub(m) Assert.StartsWith("Tesis Kodu Tanımlı Değil!!", m))
+            Assert.Empty(acilan)
+        Finally
+            Giris.glbTesisKodu = "1234567"
+            ana.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TesisKod_RakamlarKaydedilir()
+        Dim ana As New AnaSayfa
+        Try
+            Dim mesajlar As List(Of String) = ProgramOrtami.Kapatarak(Sub() ana.MenuItem1.PerformClick(),
+                                                                      Sub(f)
+                                                                          Dim t As TesisKod = CType(f, TesisKod)
+                                                                          t.TesisKodu.Text = "76a5"
+                                                                          Assert.Null(t.TesisKodu.Text)
+                                                                          t.TesisKodu.Text = "7654321"
+                                                                          t.tusKaydet.PerformClick()
+                                                                      End Sub)
+            Assert.Equal({"Kaydedildi"}, mesajlar)
+            Assert.Equal("7654321", Giris.glbTesisKodu)
+            Assert.Equal("7654321", Giris.GetConfigValue("TesisKodu"))
+        Finally
+            Giris.SetConfigValue("TesisKodu", "1234567")
+            Giris.glbTesisKodu = "1234567"
+            ana.Dispose()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Hakkinda_GosterilipKapaninca_ProgramBitinceKayanYaziDurur()
+        Dim kayan As Thread = Nothing
+        ProgramOrtami.Kapatarak(AddressOf Giris.Main, Sub(f)
+                                                          If TypeOf f Is AnaSayfa Then
+                                                              CType(f, AnaSayfa).menuHakkinda.PerformClick()
+                                                          Else
+                                                              Dim panel As pnlKayarYazi = CType(f, Hakkinda).Kayar
+                                                              kayan = CType(GetType(pnlKayarYazi).GetField("dThr", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(panel), Thread)
+                                                              Assert.True(kayan.IsAlive)
+                                                              Assert.False(kayan.IsBackground)
+                                                          End If
+                                                      End Sub)
+
+        Assert.NotNull(kayan)
+        Assert.True(Giris.dHakkinda.IsDisposed)
+        Assert.True(kayan.Join(2000))
     End Sub
 
 End Class

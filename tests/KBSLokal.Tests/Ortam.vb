@@ -22,6 +22,7 @@ Public Class ProgramOrtami
         Dim ayarlar As Form = Giris.PAYARLAR, hakkinda As Form = Giris.PHAKKINDA
         KBSServis.Sunucu.Baslat(Port)
         Giris.SetConfigValue("WebServis", ServisAdresi)
+        Giris.SetConfigValue("TesisKodu", "1234567")
         Giris.glbTesisKodu = "1234567"
     End Sub
 
@@ -47,7 +48,7 @@ Public Class ProgramOrtami
 
     ''' <summary>
     ''' Runs islem on this thread. A timer closes each message box that opens (its text is returned)
-    ''' and hands every other form that is shown to formda, once, outside the tick (Mono's timer does
+    ''' and hands every other form to formda once each time it is shown, outside the tick (Mono's timer does
     ''' not tick again while its handler runs), then closes that form if it is still open.
     ''' </summary>
     Public Shared Function Kapatarak(ByVal islem As Action, Optional ByVal formda As Action(Of Form) = Nothing) As List(Of String)
@@ -71,6 +72,7 @@ Public Class ProgramOrtami
                                                                                                     hata = ex
                                                                                                 End Try
                                                                                                 If f.Visible Then f.Close()
+                                                                                                gorulen.Remove(f)
                                                                                             End Sub))
                                        End If
                                    Next
