@@ -2,11 +2,6 @@
 <Collection("Program")>
 Public Class FormTests
 
-    Private Shared Function Gelenler() As Integer
-        Dim klasor As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Gelen")
-        Return If(Directory.Exists(klasor), Directory.GetFiles(klasor).Length, 0)
-    End Function
-
     ''' <summary>Opens DosyaGonder for tip, sends dosya with sifre1; returns the messages shown and the report box.</summary>
     Private Shared Function DosyaGonder(ByVal tip As String, ByVal dosya As String, ByRef rapor As String) As List(Of String)
         Dim dg As DosyaGonder = Giris.PDOSYAGONDER
@@ -25,13 +20,13 @@ Public Class FormTests
     <Fact>
     Public Sub DosyaGonder_XmlVeExcelDosyasiGonderilir()
         Dim rapor As String = Nothing
-        Dim once As Integer = Gelenler()
+        Dim once As Integer = ProgramOrtami.Gelenler()
 
         Assert.Equal({"2 kişi bilgisi alındı"}, DosyaGonder("XLS", ProgramOrtami.Veri("Misafir.xlsx"), rapor))
         Assert.Equal("Excel Dosya Gönder", Giris.PDOSYAGONDER.Text)
         Assert.Equal({"2 kişi bilgisi alındı"}, DosyaGonder("XML", ProgramOrtami.Veri("Misafir.xml"), rapor))
         Assert.Equal("XML Dosya Gönder", Giris.PDOSYAGONDER.Text)
-        Assert.Equal(once + 2, Gelenler())
+        Assert.Equal(once + 2, ProgramOrtami.Gelenler())
     End Sub
 
     <Fact>
@@ -39,14 +34,14 @@ Public Class FormTests
         Dim dosya As String = Path.Combine(ProgramOrtami.Klasor, "hatali.xml")
         File.WriteAllText(dosya, File.ReadAllText(ProgramOrtami.Veri("Misafir.xml")).Replace("Cinsiyet=""E"" MedeniHali=""B""", "Cinsiyet=""X"" MedeniHali=""B"""))
         Dim rapor As String = Nothing
-        Dim once As Integer = Gelenler()
+        Dim once As Integer = ProgramOrtami.Gelenler()
 
         Assert.Empty(DosyaGonder("XML", dosya, rapor))
 
         Assert.StartsWith("BELİRLENEN HATALAR", rapor)
         Assert.Contains("Satır No:2", rapor)
         Assert.Contains("'Cinsiyeti'", rapor)
-        Assert.Equal(once, Gelenler())
+        Assert.Equal(once, ProgramOrtami.Gelenler())
     End Sub
 
     ''' <summary>Fills KayitGiris with a Turkish guest named adi and saves it; returns the messages shown.</summary>
@@ -92,7 +87,7 @@ Public Class FormTests
         kisi.Rows.Clear()
         Dim liste As KayitListe = Giris.PKAYITLISTE
         Dim sayilar As New List(Of Integer)
-        Dim once As Integer = Gelenler()
+        Dim once As Integer = ProgramOrtami.Gelenler()
 
         Dim mesajlar As List(Of String) = ProgramOrtami.Kapatarak(
             Sub() liste.ShowDialog(),
@@ -111,7 +106,7 @@ Public Class FormTests
         Assert.Equal({2}, sayilar)
         Assert.Equal({"2 kişi bilgisi alındı"}, mesajlar)
         Assert.Equal(0, kisi.Rows.Count)
-        Assert.Equal(once + 1, Gelenler())
+        Assert.Equal(once + 1, ProgramOrtami.Gelenler())
     End Sub
 
 End Class

@@ -41,6 +41,16 @@ Public Class KontrolTests
         Assert.Contains(satirlar, Function(s) s.StartsWith("Satır No:2") AndAlso s.Contains("11 rakamdan"))
     End Sub
 
+    ''' <summary>Puts deger into alan, checks that TekKisiKontrol refuses the row, restores alan and returns the message.</summary>
+    Private Shared Function Reddedilen(ByVal satir As DataRow, ByVal alan As String, ByVal deger As String) As String
+        Dim eski As Object = satir(alan)
+        Dim mesaj As String = Nothing
+        satir(alan) = deger
+        Assert.False(Giris.PXML_KONTROL.TekKisiKontrol(satir, mesaj))
+        satir(alan) = eski
+        Return mesaj
+    End Function
+
     <Fact>
     Public Sub TekKisiKontrol_KodTablosuVeTarihKurallari()
         Dim vk As New vkKBS
@@ -50,23 +60,10 @@ Public Class KontrolTests
 
         Assert.True(Giris.PXML_KONTROL.TekKisiKontrol(satir, mesaj))
 
-        satir("Uyrugu") = "XYZ"
-        Assert.False(Giris.PXML_KONTROL.TekKisiKontrol(satir, mesaj))
-        Assert.StartsWith("'Ülkesi' Bilgisi Hatalı", mesaj)
-        satir("Uyrugu") = "GBR"
-
-        satir("MedeniHali") = ""
-        Assert.False(Giris.PXML_KONTROL.TekKisiKontrol(satir, mesaj))
-        Assert.StartsWith("'Medeni Hali' Bilgisi Hatalı", mesaj)
-        satir("MedeniHali") = "B"
-
-        satir("DogumTarihi") = "1900-12-31"
-        Assert.False(Giris.PXML_KONTROL.TekKisiKontrol(satir, mesaj))
-        Assert.EndsWith("1900 yılından sonraki tarihler kabul edilmektedir.", mesaj)
-        satir("DogumTarihi") = "1975-01-02"
-
-        satir("AyrilisTarihi") = "2026-12-17"
-        Assert.False(Giris.PXML_KONTROL.TekKisiKontrol(satir, mesaj))
+        Assert.StartsWith("'Ülkesi' Bilgisi Hatalı", Reddedilen(satir, "Uyrugu", "XYZ"))
+        Assert.StartsWith("'Medeni Hali' Bilgisi Hatalı", Reddedilen(satir, "MedeniHali", ""))
+        Assert.EndsWith("1900 yılından sonraki tarihler kabul edilmektedir.", Reddedilen(satir, "DogumTarihi", "1900-12-31"))
+        mesaj = Reddedilen(satir, "AyrilisTarihi", "2026-12-17")
         Assert.StartsWith("'Ayrılış Tarihi' Bilgisi Hatalı", mesaj)
         Assert.EndsWith("YYYY-AA-GG SS:DD:SS", mesaj)
     End Sub

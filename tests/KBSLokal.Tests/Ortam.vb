@@ -26,6 +26,12 @@ Public Class ProgramOrtami
         Giris.glbTesisKodu = "1234567"
     End Sub
 
+    ''' <summary>How many lists the service stand-in has stored.</summary>
+    Public Shared Function Gelenler() As Integer
+        Dim klasor As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Gelen")
+        Return If(Directory.Exists(klasor), Directory.GetFiles(klasor).Length, 0)
+    End Function
+
     Public Shared Function Veri(ByVal ad As String) As String
         Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Veri", ad)
     End Function

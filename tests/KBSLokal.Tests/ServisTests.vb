@@ -4,11 +4,6 @@ Imports System.Xml
 <Collection("Program")>
 Public Class ServisTests
 
-    Private Shared Function Gelenler() As Integer
-        Dim klasor As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Gelen")
-        Return If(Directory.Exists(klasor), Directory.GetFiles(klasor).Length, 0)
-    End Function
-
     ''' <summary>Sends the sample list as facility kod with sifre; returns Gonder's answer and the messages shown.</summary>
     Private Shared Function Gonder(ByVal kod As String, ByVal sifre As String, ByRef mesajlar As List(Of String)) As Boolean
         Dim doc As XmlDocument = ProgramOrtami.OrnekBelge()
@@ -26,15 +21,15 @@ Public Class ServisTests
     <Fact>
     Public Sub Gonder_DogruSifreyleKabulYanlisSifreyleRed()
         Dim mesajlar As List(Of String) = Nothing
-        Dim once As Integer = Gelenler()
+        Dim once As Integer = ProgramOrtami.Gelenler()
 
         Assert.True(Gonder("1234567", "sifre1", mesajlar))
         Assert.Equal("2 kişi bilgisi alındı", Assert.Single(mesajlar))
-        Assert.Equal(once + 1, Gelenler())
+        Assert.Equal(once + 1, ProgramOrtami.Gelenler())
 
         Assert.False(Gonder("1234567", "yanlis", mesajlar))
         Assert.Contains("Hata Kodu : -4", Assert.Single(mesajlar))
-        Assert.Equal(once + 1, Gelenler())
+        Assert.Equal(once + 1, ProgramOrtami.Gelenler())
     End Sub
 
     <Fact>
