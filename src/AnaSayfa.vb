@@ -47,7 +47,7 @@ Public Class AnaSayfa
     End Sub
 
     Private Sub menuKonular_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuKonular.Click
-        Process.Start(Giris.GetConfigValue("WebYardim"))
+        Giris.AdresAc(Giris.GetConfigValue("WebYardim"))
     End Sub
 
     Private Sub menuVersiyon_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuVersiyon.Click
@@ -75,7 +75,7 @@ Public Class AnaSayfa
                 ' opens nothing, and the address already shown in the message is the fallback.
                 If Uri.TryCreate(Convert.ToString(dsVersiyon.Tables(0).Rows(0).Item(2)).Trim(), UriKind.Absolute, uriIndirme) AndAlso _
                    (uriIndirme.Scheme = Uri.UriSchemeHttp OrElse uriIndirme.Scheme = Uri.UriSchemeHttps) Then
-                    Process.Start(uriIndirme.AbsoluteUri)
+                    Giris.AdresAc(uriIndirme.AbsoluteUri)
                 End If
             Else
                 MsgBox("Son Versiyonu Kullanmaktasınız!")
@@ -94,7 +94,7 @@ Public Class AnaSayfa
     End Sub
 
     Private Sub menuWeb_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuWeb.Click
-        Process.Start(Giris.GetConfigValue("WebAdres"))
+        Giris.AdresAc(Giris.GetConfigValue("WebAdres"))
     End Sub
 
     Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
@@ -102,10 +102,10 @@ Public Class AnaSayfa
     End Sub
 
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
-        Process.Start("http://tckimlik.nvi.gov.tr/Web/QueryIdentityNumber.aspx")
+        Giris.AdresAc("http://tckimlik.nvi.gov.tr/Web/QueryIdentityNumber.aspx")
     End Sub
 
     Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
-        Process.Start("http://tckimlik.nvi.gov.tr/Web/VerifyIdentityNumber.aspx")
+        Giris.AdresAc("http://tckimlik.nvi.gov.tr/Web/VerifyIdentityNumber.aspx")
     End Sub
 End Class

@@ -102,6 +102,18 @@ Module Giris
     End Property
 
 
+    ''' <summary>
+    ''' Opens an address in the desktop's browser. Mono 6.x on Linux no longer hands an address it
+    ''' cannot run to xdg-open, so there the address is handed to xdg-open here.
+    ''' </summary>
+    Public Sub AdresAc(ByVal adres As String)
+        Try
+            Process.Start(adres)
+        Catch ex As System.ComponentModel.Win32Exception When Environment.OSVersion.Platform = PlatformID.Unix
+            Process.Start("xdg-open", """" & adres & """")
+        End Try
+    End Sub
+
     Public Function GetConfigValue(ByVal name As String) As String
         Dim streamReader As StreamReader
         Dim xml As String

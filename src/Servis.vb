@@ -134,11 +134,11 @@ Public Class Servis
 
             If dst.Tables(0).Rows(0).Item(1) = -1 Then
                 If MsgBox("Yeni Şifrenizi Tanımlamak İçin Web Uygulamasına Yönlendirileceksiniz!", vbOKCancel) = vbOK Then
-                    System.Diagnostics.Process.Start(GetConfigValue("WebAdres"))
+                    AdresAc(GetConfigValue("WebAdres"))
                 End If
             ElseIf dst.Tables(0).Rows(0).Item(1) = -2 Then
                 If MsgBox("Kullanıcınızı Aktif Hale Getirmek ve Yeni Şifre Tanımlanması İçin Web Uygulamasına Yönlendirileceksiniz!", vbOKCancel) = vbOK Then
-                    System.Diagnostics.Process.Start(GetConfigValue("WebAdres"))
+                    AdresAc(GetConfigValue("WebAdres"))
                 End If
 
             ElseIf dst.Tables(0).Rows(0).Item(1) = -3 Then

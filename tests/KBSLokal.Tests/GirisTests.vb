@@ -51,6 +51,28 @@ Public Class GirisTests
     End Sub
 
     <Fact>
+    Public Sub WebSayfalariTarayicidaAcilir()
+        Dim ana As New AnaSayfa
+        File.Delete(ProgramOrtami.Tarayici & ".log")
+
+        ana.menuWeb.PerformClick()
+        ana.menuKonular.PerformClick()
+        ana.MenuItem3.PerformClick()
+        ana.MenuItem4.PerformClick()
+
+        Dim acilan As String() = {}
+        For i As Integer = 1 To 50
+            If File.Exists(ProgramOrtami.Tarayici & ".log") Then acilan = File.ReadAllLines(ProgramOrtami.Tarayici & ".log")
+            If acilan.Length = 4 Then Exit For
+            Thread.Sleep(100)
+        Next
+        Dim beklenen As String() = {Giris.GetConfigValue("WebAdres"), Giris.GetConfigValue("WebYardim"),
+                                    "http://tckimlik.nvi.gov.tr/Web/QueryIdentityNumber.aspx", "http://tckimlik.nvi.gov.tr/Web/VerifyIdentityNumber.aspx"}
+        Assert.Equal(beklenen.OrderBy(Function(a) a), acilan.OrderBy(Function(a) a))
+        ana.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub TesisKod_RakamlarKaydedilir()
         Dim ana As New AnaSayfa
         Try

@@ -8,6 +8,7 @@ Public Class ProgramOrtami
     Public Const Port As Integer = 8091
     Public Const ServisAdresi As String = "http://localhost:8091/KBS_Tesis/WEBSERVIS/KBSUP.asmx"
     Public Shared AnaBaslik As String
+    Public Shared ReadOnly Tarayici As String = Path.Combine(Path.GetTempPath(), "kbs_tarayici_" & Process.GetCurrentProcess().Id)
     Public Shared ReadOnly Klasor As String = Path.Combine(Path.GetTempPath(), "kbs_test_" & Process.GetCurrentProcess().Id)
 
     Public Sub New()
@@ -16,6 +17,10 @@ Public Class ProgramOrtami
         File.Copy(Path.Combine(kaynak, "KBS_Lokal.exe.config"), Path.Combine(Klasor, "KBS_Lokal.exe.config"), True)
         File.Copy(Path.Combine(kaynak, "XML", "KayitSema.xsd"), Path.Combine(Klasor, "XML", "KayitSema.xsd"), True)
         Directory.SetCurrentDirectory(Klasor)
+        ' The desktop's browser, for xdg-open: it only notes the addresses it is given.
+        File.WriteAllText(Tarayici, "#!/bin/sh" & vbLf & "echo ""$1"" >> """ & Tarayici & ".log""" & vbLf)
+        Process.Start("chmod", "+x " & Tarayici).WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", Tarayici)
         AnaBaslik = ProgramiBaslat()
         ' Under a test runner's application domain, Mono's web services replace the settings
         ' reader on their first use, so the forms that read settings when built are built first.
