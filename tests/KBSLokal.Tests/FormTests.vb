@@ -44,7 +44,7 @@ Public Class FormTests
         Assert.Equal(once, ProgramOrtami.Gelenler())
     End Sub
 
-    ''' <summary>Fills KayitGiris with a Turkish guest named adi and saves it; returns the messages shown.</summary>
+    ''' <summary>Fills KayitGiris with a Turkish guest named adi and saves it.</summary>
     Private Shared Sub KisiGir(ByVal g As KayitGiris, ByVal adi As String)
         g.Uyrugu.SelectedValue = "TC"
         g.TCKimlikNo.Text = "10000000146"
