@@ -72,7 +72,8 @@ Partial Public Class Ayarlar
     End Sub
 
     Private Sub menuKaydet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuKaydet.Click
-        Call Kaydet()
+        ' Like the button, the menu saves only an address that has just passed the test.
+        If tusKaydet.Enabled Then Call Kaydet()
     End Sub
 
     Private Sub menuTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuTest.Click

@@ -9,7 +9,8 @@ Imports System.Text
 Public Class XML_Kontrol
 
     ''' <summary>
-    ''' Set only by HataSatiriYaz, and reset at the start of DOC_Kontrol.
+    ''' Set by HataSatiriYaz and by a row that fails in KisiKontrol, and reset at the start of
+    ''' DOC_Kontrol.
     ''' </summary>
     Public hataVarmi As Boolean
     Public txtPath As String
@@ -27,7 +28,7 @@ Public Class XML_Kontrol
     ''' attributes. On success, pyol is replaced with the path of the written XML file.
     ''' </summary>
     Public Function XLS_XML(ByRef pyol As String, ByRef Doc As System.Xml.XmlDocument) As Boolean
-        Dim myExcel As Microsoft.Office.Interop.Excel.Application
+        Dim myExcel As Microsoft.Office.Interop.Excel.Application = Nothing
         Dim objWB As Microsoft.Office.Interop.Excel.Workbook = Nothing
         Dim row As Integer
 
@@ -144,9 +145,12 @@ Public Class XML_Kontrol
              " Üretilen Hata Mesajı :" & ControlChars.Cr & _
                 ex.ToString())
         Finally
-            ' The workbook is closed on both the success and failure paths.
+            ' The workbook is closed and Excel quit on both the success and failure paths.
             If Not objWB Is Nothing Then
                 objWB.Close()
+            End If
+            If Not myExcel Is Nothing Then
+                myExcel.Quit()
             End If
         End Try
 
@@ -164,14 +168,15 @@ Public Class XML_Kontrol
 
         Try
 
-            ' The file is always decoded as ISO-8859-9, whatever its own declaration says.
-            Dim Reader As New System.IO.StreamReader(pYol, System.Text.Encoding.GetEncoding("iso-8859-9"))
+            ' The file is always decoded as ISO-8859-9, whatever its own declaration says. It is
+            ' closed also when loading fails.
+            Using Reader As New System.IO.StreamReader(pYol, System.Text.Encoding.GetEncoding("iso-8859-9"))
 
-            ' With no resolver, external DTDs and entities are not fetched while loading.
-            Doc.XmlResolver = Nothing
-            Doc.Load(Reader)
+                ' With no resolver, external DTDs and entities are not fetched while loading.
+                Doc.XmlResolver = Nothing
+                Doc.Load(Reader)
 
-            Reader.Close()
+            End Using
 
             Dim Schema As String = ""
 
@@ -188,7 +193,9 @@ Public Class XML_Kontrol
             'Programın kurulduğu pathdeki XML\KayitSema.xsd dosyasına bakıyor...
             If File.Exists(String.Format("{0}\XML\KayitSema.xsd", Giris.glbPrgAdres)) Then
                 resolver.Credentials = System.Net.CredentialCache.DefaultCredentials
-                xmlSchemaCollection.Add(Nothing, New System.Xml.XmlTextReader(String.Format("{0}\XML\KayitSema.xsd", Giris.glbPrgAdres)), resolver)
+                Using semaOkuyucu As New System.Xml.XmlTextReader(String.Format("{0}\XML\KayitSema.xsd", Giris.glbPrgAdres))
+                    xmlSchemaCollection.Add(Nothing, semaOkuyucu, resolver)
+                End Using
             Else
                 MsgBox("ŞEMA OLARAK KULLANILAN DOSYA ('XML\KayitSema.xsd') BULUNAMADI. İŞLEME DEVAM EDİLEMİYOR")
                 Return False
@@ -421,15 +428,14 @@ Public Class XML_Kontrol
         If Kisi Then
             fStream = File.AppendText(txtPath)
 
-            ' CStr of a DBNull field throws here. Inside KisiKontrol, that ends the row's checks,
-            ' and its catch writes a general line instead. PadRight never shortens, so long values
-            ' push the later columns out of line.
+            ' A DBNull field (an attribute missing from this row) is written as "". PadRight never
+            ' shortens, so long values push the later columns out of line.
             fStream.WriteLine(CStr("Satır No:" & drow("SiraNo")).PadRight(22, " "c) & _
-                            " Oda No:" & CStr(drow("VerilenOdaNo")).PadRight(10, " "c) & _
-                            "Adı:" & CStr(drow("Adi")).PadRight(25, " "c) & _
-                            "Soyadı:" & CStr(drow("Soyadi")).PadRight(25, " "c) & _
+                            " Oda No:" & Convert.ToString(drow("VerilenOdaNo")).PadRight(10, " "c) & _
+                            "Adı:" & Convert.ToString(drow("Adi")).PadRight(25, " "c) & _
+                            "Soyadı:" & Convert.ToString(drow("Soyadi")).PadRight(25, " "c) & _
                             " Hatalı Alan:" & Ad(AlanAdi).PadRight(35, " "c) & _
-                            " Değeri:" & CStr(drow(AlanAdi)).PadRight(25, " "c) & _
+                            " Değeri:" & Convert.ToString(drow(AlanAdi)).PadRight(25, " "c) & _
                             " Açıklama:" & mesaj)
 
         Else
@@ -447,8 +453,9 @@ Public Class XML_Kontrol
     ''' <summary>
     ''' Before any check, SiraNo is renumbered 1..n in row order, so the report and the later merge
     ''' use these numbers, not the incoming ones. Every check runs, so one row can add several
-    ''' report lines. An exception inside a row writes one general line and moves on to the next
-    ''' row. The return value is always False, so callers read hataVarmi instead.
+    ''' report lines. An exception inside a row writes one general line, counts as an error and
+    ''' moves on to the next row. The return value is always False, so callers read hataVarmi
+    ''' instead.
     ''' </summary>
     Private Function KisiKontrol(ByVal pDs As DataSet, ByVal pTableNo As Integer, ByRef pMesaj As String) As Boolean
         Dim drow As DataRow
@@ -600,6 +607,7 @@ Public Class XML_Kontrol
                 End If
 
             Catch exy As Exception
+                hataVarmi = True
 
                 If File.Exists(txtPath) = False Then
                     'Dosya yoksa oluştur
@@ -679,12 +687,12 @@ Public Class XML_Kontrol
                 End If
             End If
 
-            ' Unlike KisiKontrol, the reference lookup below runs even when the value is blank.
+            ' As in KisiKontrol, only a non-blank value is looked up in the reference table.
             If KntBool(drow("MedeniHali"), False, "E", msj) = False Then
                 pMesaj = Ad("MedeniHali") & " Bilgisi Hatalı" & ControlChars.Cr & msj
                 Return False
             Else
-                If IsNothing(Giris.glbUlkeler.MedeniHal.FindByKod(CStr(drow("MedeniHali")))) Then
+                If Convert.ToString(drow("MedeniHali")).Trim.Length > 0 AndAlso IsNothing(Giris.glbUlkeler.MedeniHal.FindByKod(CStr(drow("MedeniHali")))) Then
                     pMesaj = Ad("MedeniHali") & " Bilgisi Hatalı" & ControlChars.Cr & msj
                     Return False
                 End If

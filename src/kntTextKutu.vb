@@ -67,18 +67,19 @@ Public Class kntTextKutu
     End Property
 
     Private Sub kntTextKutu_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.TextChanged
-        ' dStr holds the last accepted text. Restoring it raises this event again, and this
-        ' comparison stops the loop. AppendText("") moves the caret to the end.
+        ' dStr holds the last accepted text as the box holds it, so restoring it keeps markers and
+        ' spaces. Restoring raises this event again, and the accepted text passes the checks.
+        ' AppendText("") moves the caret to the end.
         If Text <> "" AndAlso Text <> dStr Then
             If dSayisalGiris AndAlso Not IsNumeric(Text) Then
-                Text = dStr
+                MyBase.Text = dStr
                 AppendText("")
             ElseIf dRegexFormat <> "" AndAlso dRegex.IsMatch(CStr(Text)) Then
-                Text = dStr
+                MyBase.Text = dStr
                 AppendText("")
             End If
         End If
-        dStr = CStr(Text)
+        dStr = MyBase.Text
 
     End Sub
 

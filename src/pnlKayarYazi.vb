@@ -70,13 +70,14 @@ Public Class pnlKayarYazi
     End Sub
 
     ''' <summary>
-    ''' Each Refresh adds one 5-pixel step, about ten per second. Calling calistir again replaces
+    ''' Each Refresh adds one 5-pixel step, about ten per second. The Refresh is handed to the
+    ''' window's own thread, and only while the window exists. Calling calistir again replaces
     ''' dThr, which ends this earlier loop.
     ''' </summary>
     Sub kontrolor()
         Dim thr As Object = Thread.CurrentThread
         While thr Is dThr
-            Me.Refresh()
+            If Me.IsHandleCreated Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Refresh))
             Thread.Sleep(100)
         End While
     End Sub

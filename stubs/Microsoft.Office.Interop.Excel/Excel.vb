@@ -5,6 +5,11 @@ Namespace Microsoft.Office.Interop.Excel
     <ComVisible(True), ProgId("Excel.Application")>
     Public Class Application
         Public ReadOnly Property Workbooks As New Workbooks
+
+        ' No Excel process runs behind the stand-in, and an opened workbook holds nothing open,
+        ' so there is nothing to end.
+        Public Sub Quit()
+        End Sub
     End Class
 
     Public Class Workbooks

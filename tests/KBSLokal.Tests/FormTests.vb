@@ -82,6 +82,18 @@ Public Class FormTests
     End Sub
 
     <Fact>
+    Public Sub scmTarih_VtTarihMilisaniyesiyleGeriOkunur()
+        Dim tarih As New scmTarih
+        Dim an As New Date(2026, 12, 15, 14, 30, 5, 123)
+        tarih.Value = an
+
+        tarih.VtTarih = tarih.VtTarih
+
+        Assert.Equal(an, tarih.Value)
+        tarih.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub KayitListe_ElleGirilenlerGonderilirVeListeBosalir()
         Dim kisi As vkKBS.KisiDataTable = Giris.PKAYITCLASS.DATASET.Kisi
         kisi.Rows.Clear()

@@ -113,4 +113,33 @@ Public Class GirisTests
         Assert.True(kayan.Join(2000))
     End Sub
 
+    ''' <summary>A scrolling caption that counts its refreshes, and those made off the window's thread.</summary>
+    Private Class SayanKayar
+        Inherits pnlKayarYazi
+        Public Toplam, BaskaIsParcacigi As Integer
+
+        Public Overrides Sub Refresh()
+            Toplam += 1
+            If InvokeRequired Then BaskaIsParcacigi += 1
+            MyBase.Refresh()
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub KayanYazi_PencereninIsParcacigindaYenilenir()
+        Dim pencere As New Form, kayar As New SayanKayar
+        pencere.Controls.Add(kayar)
+        pencere.Show()
+        kayar.calistir()
+        Dim bitis As Date = Now.AddMilliseconds(500)
+        While Now < bitis
+            Application.DoEvents()
+            Thread.Sleep(10)
+        End While
+        pencere.Dispose()
+
+        Assert.True(kayar.Toplam > 0)
+        Assert.Equal(0, kayar.BaskaIsParcacigi)
+    End Sub
+
 End Class

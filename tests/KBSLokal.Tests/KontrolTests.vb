@@ -41,6 +41,27 @@ Public Class KontrolTests
         Assert.Contains(satirlar, Function(s) s.StartsWith("Satır No:2") AndAlso s.Contains("11 rakamdan"))
     End Sub
 
+    <Fact>
+    Public Sub DOC_Kontrol_SatirdaHataVeEksikAlan_RaporaYazilirVeAktarilmaz()
+        Dim doc As XmlDocument = ProgramOrtami.OrnekBelge()
+        Kisi(doc, 1).SetAttribute("NufusCilt", "99999999999999999999")
+        Dim vk As New vkKBS
+        Dim sonuc As Boolean = True
+
+        Assert.Empty(ProgramOrtami.Kapatarak(Sub() sonuc = Giris.PXML_KONTROL.DOC_Kontrol(doc, vk)))
+        Assert.False(sonuc)
+        Assert.Equal(0, vk.Kisi.Rows.Count)
+        Assert.Contains("2. KAYITTA HATA GENEL VAR : ", File.ReadAllText(Giris.PXML_KONTROL.txtPath))
+
+        doc = ProgramOrtami.OrnekBelge()
+        Kisi(doc, 1).RemoveAttribute("VerilenOdaNo")
+        Kisi(doc, 1).SetAttribute("Cinsiyet", "X")
+        Assert.Empty(ProgramOrtami.Kapatarak(Sub() sonuc = Giris.PXML_KONTROL.DOC_Kontrol(doc, vk)))
+        Assert.False(sonuc)
+        Dim satirlar As String() = File.ReadAllLines(Giris.PXML_KONTROL.txtPath)
+        Assert.Contains(satirlar, Function(s) s.StartsWith("Satır No:2") AndAlso s.Contains(" Oda No:    ") AndAlso s.Contains("'Cinsiyeti'"))
+    End Sub
+
     ''' <summary>Puts deger into alan, checks that TekKisiKontrol refuses the row, restores alan and returns the message.</summary>
     Private Shared Function Reddedilen(ByVal satir As DataRow, ByVal alan As String, ByVal deger As String) As String
         Dim eski As Object = satir(alan)
@@ -61,7 +82,10 @@ Public Class KontrolTests
         Assert.True(Giris.PXML_KONTROL.TekKisiKontrol(satir, mesaj))
 
         Assert.StartsWith("'Ülkesi' Bilgisi Hatalı", Reddedilen(satir, "Uyrugu", "XYZ"))
-        Assert.StartsWith("'Medeni Hali' Bilgisi Hatalı", Reddedilen(satir, "MedeniHali", ""))
+        Assert.StartsWith("'Medeni Hali' Bilgisi Hatalı", Reddedilen(satir, "MedeniHali", "X"))
+        satir("MedeniHali") = ""
+        Assert.True(Giris.PXML_KONTROL.TekKisiKontrol(satir, mesaj))
+        satir("MedeniHali") = "B"
         Assert.EndsWith("1900 yılından sonraki tarihler kabul edilmektedir.", Reddedilen(satir, "DogumTarihi", "1900-12-31"))
         mesaj = Reddedilen(satir, "AyrilisTarihi", "2026-12-17")
         Assert.StartsWith("'Ayrılış Tarihi' Bilgisi Hatalı", mesaj)

@@ -72,6 +72,7 @@ Public Class ServisTests
                     ayarlar.SrvAdi.Text = ProgramOrtami.ServisAdresi.Replace("KBSUP.asmx", "YOK.asmx")
                     ayarlar.TEST.PerformClick()
                     Assert.False(ayarlar.tusKaydet.Enabled)
+                    ayarlar.menuKaydet.PerformClick()
                     ayarlar.SrvAdi.Text = ProgramOrtami.ServisAdresi.Replace("KBSUP", "kbsup")
                     ayarlar.TEST.PerformClick()
                     ayarlar.tusKaydet.PerformClick()
