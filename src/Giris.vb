@@ -1,5 +1,4 @@
 Imports System.IO
-Imports System.IO.StringWriter
 Module Giris
 
     Friend dBglCumlesi As String
@@ -117,13 +116,11 @@ Module Giris
     Public Function GetConfigValue(ByVal name As String) As String
         Dim streamReader As StreamReader
         Dim xml As String
-        Dim value As String
 
         Try
             streamReader = New StreamReader(String.Format("{0}\KBS_Lokal.exe.config", glbPrgAdres))
 
-            ' xml starts as Nothing, and concatenating Nothing yields just the file text.
-            xml += streamReader.ReadToEnd
+            xml = streamReader.ReadToEnd
 
             ' The reader is closed before parsing so the file is not held open while the DataSet
             ' is built.
@@ -137,8 +134,7 @@ Module Giris
             ' changes so that another element becomes table 1, lookups read the wrong rows.
             For i As Integer = 0 To dataSet.Tables(1).Rows.Count
                 If dataSet.Tables(1).Rows(i).Item(0) = name Then
-                    value = dataSet.Tables(1).Rows(i).Item(1)
-                    Return value
+                    Return dataSet.Tables(1).Rows(i).Item(1)
                 End If
             Next
         Catch ex As Exception
@@ -162,7 +158,7 @@ Module Giris
         Try
             streamReader = New StreamReader(String.Format("{0}\KBS_Lokal.exe.config", glbPrgAdres))
 
-            xml += streamReader.ReadToEnd
+            xml = streamReader.ReadToEnd
 
             streamReader.Close()
 
@@ -189,9 +185,7 @@ Module Giris
             ' Either stream may be Nothing, depending on which step threw.
             If Not streamReader Is Nothing Then streamReader.Close()
             If Not streamWriter Is Nothing Then streamWriter.Close()
-            GoTo ErrLabel
         End Try
-ErrLabel:
         ' Every failure in the read, the parse or the write ends here, so False means the file may
         ' be unchanged or only partly written.
         Return False
