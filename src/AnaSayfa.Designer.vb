@@ -24,15 +24,15 @@ Partial Class AnaSayfa
     Friend WithEvents menuManuel As System.Windows.Forms.MenuItem
     Friend WithEvents menuBilgi As System.Windows.Forms.MenuItem
     Friend WithEvents menuServis As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem4 As System.Windows.Forms.MenuItem
+    Friend WithEvents menuKimlikDogrulama As System.Windows.Forms.MenuItem
     Friend WithEvents menuHakkinda As System.Windows.Forms.MenuItem
     Friend WithEvents menuWeb As System.Windows.Forms.MenuItem
     Friend WithEvents menuKonular As System.Windows.Forms.MenuItem
     Friend WithEvents menuYardim As System.Windows.Forms.MenuItem
     Friend WithEvents menuVersiyon As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem3 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem2 As System.Windows.Forms.MenuItem
-    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents menuKimlikSorgulama As System.Windows.Forms.MenuItem
+    Friend WithEvents menuUygulamalar As System.Windows.Forms.MenuItem
+    Friend WithEvents menuTesisKodu As System.Windows.Forms.MenuItem
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -46,12 +46,12 @@ Partial Class AnaSayfa
         Me.menuXLS = New System.Windows.Forms.MenuItem
         Me.menuManuel = New System.Windows.Forms.MenuItem
         Me.menuBilgi = New System.Windows.Forms.MenuItem
-        Me.MenuItem1 = New System.Windows.Forms.MenuItem
+        Me.menuTesisKodu = New System.Windows.Forms.MenuItem
         Me.menuServis = New System.Windows.Forms.MenuItem
-        Me.MenuItem2 = New System.Windows.Forms.MenuItem
+        Me.menuUygulamalar = New System.Windows.Forms.MenuItem
         Me.menuWeb = New System.Windows.Forms.MenuItem
-        Me.MenuItem3 = New System.Windows.Forms.MenuItem
-        Me.MenuItem4 = New System.Windows.Forms.MenuItem
+        Me.menuKimlikSorgulama = New System.Windows.Forms.MenuItem
+        Me.menuKimlikDogrulama = New System.Windows.Forms.MenuItem
         Me.menuYardim = New System.Windows.Forms.MenuItem
         Me.menuKonular = New System.Windows.Forms.MenuItem
         Me.menuVersiyon = New System.Windows.Forms.MenuItem
@@ -62,7 +62,7 @@ Partial Class AnaSayfa
         '
         'MainMenu1
         '
-        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.menuDosya, Me.menuBilgi, Me.MenuItem2, Me.menuYardim, Me.menuCikis})
+        Me.MainMenu1.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.menuDosya, Me.menuBilgi, Me.menuUygulamalar, Me.menuYardim, Me.menuCikis})
         '
         'menuDosya
         '
@@ -88,39 +88,39 @@ Partial Class AnaSayfa
         'menuBilgi
         '
         Me.menuBilgi.Index = 1
-        Me.menuBilgi.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.MenuItem1, Me.menuServis})
+        Me.menuBilgi.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.menuTesisKodu, Me.menuServis})
         Me.menuBilgi.Text = "&Bilgi Değişikliği"
         '
-        'MenuItem1
+        'menuTesisKodu
         '
-        Me.MenuItem1.Index = 0
-        Me.MenuItem1.Text = "&Tesis Kodu"
+        Me.menuTesisKodu.Index = 0
+        Me.menuTesisKodu.Text = "&Tesis Kodu"
         '
         'menuServis
         '
         Me.menuServis.Index = 1
         Me.menuServis.Text = "&Servis Adresi"
         '
-        'MenuItem2
+        'menuUygulamalar
         '
-        Me.MenuItem2.Index = 2
-        Me.MenuItem2.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.menuWeb, Me.MenuItem3, Me.MenuItem4})
-        Me.MenuItem2.Text = "&Uygulamalar"
+        Me.menuUygulamalar.Index = 2
+        Me.menuUygulamalar.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.menuWeb, Me.menuKimlikSorgulama, Me.menuKimlikDogrulama})
+        Me.menuUygulamalar.Text = "&Uygulamalar"
         '
         'menuWeb
         '
         Me.menuWeb.Index = 0
         Me.menuWeb.Text = "&KBS Web Uygulaması"
         '
-        'MenuItem3
+        'menuKimlikSorgulama
         '
-        Me.MenuItem3.Index = 1
-        Me.MenuItem3.Text = "T.C. Kimlik No Sorgulama"
+        Me.menuKimlikSorgulama.Index = 1
+        Me.menuKimlikSorgulama.Text = "T.C. Kimlik No Sorgulama"
         '
-        'MenuItem4
+        'menuKimlikDogrulama
         '
-        Me.MenuItem4.Index = 2
-        Me.MenuItem4.Text = "T.C. Kimlik No Doğrulama "
+        Me.menuKimlikDogrulama.Index = 2
+        Me.menuKimlikDogrulama.Text = "T.C. Kimlik No Doğrulama "
         '
         'menuYardim
         '

@@ -21,21 +21,21 @@ Public Class AnaSayfa
     Private Sub menuXML_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuXML.Click
         ' A code made only of spaces counts as missing, so nothing is sent without a facility
         ' code.
-        If CType(Giris.glbTesisKodu, String).Trim.Length > 0 Then
+        If Giris.glbTesisKodu.Trim.Length > 0 Then
             Giris.PDOSYAGONDER.ShowDialog("XML")
         Else
             MsgBox("Tesis Kodu Tanımlı Değil!!" & Chr(13) & "'Bilgi Değişikliği' altındaki 'Tesis Kodu' menüsünden Tesis Kodunuzu Tanımlanyınız.!!")
         End If
     End Sub
     Private Sub menuXLS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuXLS.Click
-        If CType(Giris.glbTesisKodu, String).Trim.Length > 0 Then
+        If Giris.glbTesisKodu.Trim.Length > 0 Then
             Giris.PDOSYAGONDER.ShowDialog("XLS")
         Else
             MsgBox("Tesis Kodu Tanımlı Değil!!" & Chr(13) & "'Bilgi Değişikliği' altındaki 'Tesis Kodu' menüsünden Tesis Kodunuzu Tanımlanyınız.!!")
         End If
     End Sub
     Private Sub menuManuel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuManuel.Click
-        If CType(Giris.glbTesisKodu, String).Trim.Length > 0 Then
+        If Giris.glbTesisKodu.Trim.Length > 0 Then
             Giris.PKAYITLISTE.ShowDialog()
         Else
             MsgBox("Tesis Kodu Tanımlı Değil!!" & Chr(13) & "'Bilgi Değişikliği' altındaki 'Tesis Kodu' menüsünden Tesis Kodunuzu Tanımlanyınız.!!")
@@ -97,15 +97,15 @@ Public Class AnaSayfa
         Giris.AdresAc(Giris.GetConfigValue("WebAdres"))
     End Sub
 
-    Private Sub MenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem1.Click
+    Private Sub menuTesisKodu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuTesisKodu.Click
         Giris.PTESISKOD.ShowDialog()
     End Sub
 
-    Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
+    Private Sub menuKimlikSorgulama_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuKimlikSorgulama.Click
         Giris.AdresAc("http://tckimlik.nvi.gov.tr/Web/QueryIdentityNumber.aspx")
     End Sub
 
-    Private Sub MenuItem4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem4.Click
+    Private Sub menuKimlikDogrulama_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuKimlikDogrulama.Click
         Giris.AdresAc("http://tckimlik.nvi.gov.tr/Web/VerifyIdentityNumber.aspx")
     End Sub
 End Class

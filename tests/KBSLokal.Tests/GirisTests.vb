@@ -57,8 +57,8 @@ Public Class GirisTests
 
         ana.menuWeb.PerformClick()
         ana.menuKonular.PerformClick()
-        ana.MenuItem3.PerformClick()
-        ana.MenuItem4.PerformClick()
+        ana.menuKimlikSorgulama.PerformClick()
+        ana.menuKimlikDogrulama.PerformClick()
 
         Dim acilan As String() = {}
         For i As Integer = 1 To 50
@@ -76,7 +76,7 @@ Public Class GirisTests
     Public Sub TesisKod_RakamlarKaydedilir()
         Dim ana As New AnaSayfa
         Try
-            Dim mesajlar As List(Of String) = ProgramOrtami.Kapatarak(Sub() ana.MenuItem1.PerformClick(),
+            Dim mesajlar As List(Of String) = ProgramOrtami.Kapatarak(Sub() ana.menuTesisKodu.PerformClick(),
                                                                       Sub(f)
                                                                           Dim t As TesisKod = CType(f, TesisKod)
                                                                           t.TesisKodu.Text = "76a5"
