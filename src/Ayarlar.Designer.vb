@@ -18,7 +18,7 @@ Partial Public Class Ayarlar
     Friend WithEvents pnlTus As System.Windows.Forms.Panel
     Friend WithEvents tusKaydet As System.Windows.Forms.Button
     Friend WithEvents tusCikis As System.Windows.Forms.Button
-    Friend WithEvents anaMnuReyon As System.Windows.Forms.MainMenu
+    Friend WithEvents anaMenu As System.Windows.Forms.MainMenu
     Friend WithEvents menuProgram As System.Windows.Forms.MenuItem
     Friend WithEvents menuKaydet As System.Windows.Forms.MenuItem
     Friend WithEvents MenuCikis As System.Windows.Forms.MenuItem
@@ -36,7 +36,7 @@ Partial Public Class Ayarlar
         Me.TEST = New System.Windows.Forms.Button
         Me.tusKaydet = New System.Windows.Forms.Button
         Me.tusCikis = New System.Windows.Forms.Button
-        Me.anaMnuReyon = New System.Windows.Forms.MainMenu
+        Me.anaMenu = New System.Windows.Forms.MainMenu
         Me.menuProgram = New System.Windows.Forms.MenuItem
         Me.menuTest = New System.Windows.Forms.MenuItem
         Me.menuKaydet = New System.Windows.Forms.MenuItem
@@ -86,9 +86,9 @@ Partial Public Class Ayarlar
         Me.tusCikis.TabIndex = 4
         Me.tusCikis.Text = "&İptal"
         '
-        'anaMnuReyon
+        'anaMenu
         '
-        Me.anaMnuReyon.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.menuProgram})
+        Me.anaMenu.MenuItems.AddRange(New System.Windows.Forms.MenuItem() {Me.menuProgram})
         '
         'menuProgram
         '
@@ -149,7 +149,7 @@ Partial Public Class Ayarlar
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
         Me.MaximumSize = New System.Drawing.Size(488, 192)
-        Me.Menu = Me.anaMnuReyon
+        Me.Menu = Me.anaMenu
         Me.MinimizeBox = False
         Me.MinimumSize = New System.Drawing.Size(488, 192)
         Me.Name = "Ayarlar"

@@ -35,7 +35,7 @@ Partial Public Class Ayarlar
             TEST.Enabled = False
             Cursor = Cursors.WaitCursor
             Dim Kaynak As New KBS_Lokal.KBSUP.KBSUP
-            Kaynak.Url() = SrvAdi.Text
+            Kaynak.Url = SrvAdi.Text
             Kaynak.Test()
             MsgBox("Test Olumlu")
             tusKaydet.Enabled = True
