@@ -96,14 +96,13 @@ Public Class Servis
                 Dim token As New UsernameToken(glbTesisKodu, sifre, PasswordOption.SendNone)
                 Dim context As SoapContext = servis.RequestSoapContext
                 context.Security.Tokens.Add(token)
-                Dim enc As EncryptedData = New EncryptedData(token)
 
-                ' Ýmzalamayý etkinleþtir.
+                ' İmzalamayı etkinleştir.
                 Dim signature As MessageSignature = New MessageSignature(token)
                 ' Create a signature element. 
                 context.Security.Elements.Add(signature)
 
-                ' Gönderilecek mesajlar için geçerlilik süresini kýsaltýyoruz. Bu olmadan da çalýþýr.
+                ' Gönderilecek mesajlar için geçerlilik süresini kısaltıyoruz. Bu olmadan da çalışır.
                 context.Security.Timestamp.TtlInSeconds = 60
 
                 ' Attachment gönder.

@@ -100,12 +100,6 @@ Namespace Microsoft.Web.Services2.Security
             Token = t
         End Sub
     End Class
-
-    ' Created by the caller but never added to the message.
-    Public Class EncryptedData
-        Sub New(t As Tokens.UsernameToken)
-        End Sub
-    End Class
 End Namespace
 
 Namespace Microsoft.Web.Services2.Attachments
