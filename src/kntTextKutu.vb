@@ -1,6 +1,5 @@
 Option Explicit On
 
-Imports System.Data.OleDb
 Imports System.Text.RegularExpressions
 ''' <summary>
 ''' In numeric mode, only text that IsNumeric accepts is kept. YaziFormati holds a pattern that

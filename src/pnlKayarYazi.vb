@@ -75,7 +75,7 @@ Public Class pnlKayarYazi
     ''' dThr, which ends this earlier loop.
     ''' </summary>
     Sub kontrolor()
-        Dim thr As Object = Thread.CurrentThread
+        Dim thr As Thread = Thread.CurrentThread
         While thr Is dThr
             If Me.IsHandleCreated Then Me.BeginInvoke(New MethodInvoker(AddressOf Me.Refresh))
             Thread.Sleep(100)
