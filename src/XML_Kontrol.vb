@@ -1,4 +1,3 @@
-Imports lbs = KBS_Lokal.Giris
 Imports System.IO
 Imports System.Text
 
@@ -32,8 +31,6 @@ Public Class XML_Kontrol
         Dim objWB As Microsoft.Office.Interop.Excel.Workbook = Nothing
         Dim row As Integer
 
-        Dim pDs As New vkKBS
-
         row = 0
         Dim strXML As New System.Text.StringBuilder
 
@@ -47,11 +44,6 @@ Public Class XML_Kontrol
             'Excel sayfa indeksi 1 den başlar
 
             row = 1
-
-            '-- Varsayılan olarak toplanan giriş sayısı sıfır...
-            Dim i As Integer = 0
-
-            Dim blnTamam As Boolean = True
 
             strXML.Append("<?xml version=""1.0"" encoding=""iso-8859-9""?>")
 
@@ -178,7 +170,7 @@ Public Class XML_Kontrol
 
             End Using
 
-            Dim Schema As String = ""
+            Dim hashDegeri As String = ""
 
             Dim Context As New System.Xml.XmlParserContext(Nothing, Nothing, "", System.Xml.XmlSpace.Default)
             ' The serialized InnerXml of Doc is validated, not the file's original bytes.
@@ -212,12 +204,12 @@ Public Class XML_Kontrol
             ' hash instruction; for example, <?hash abc?> gives "abc".
             Do While xmlNodeReader.Read()
                 If xmlNodeReader.LocalName = "hash" Then
-                    Schema = xmlNodeReader.Value
+                    hashDegeri = xmlNodeReader.Value
                 End If
             Loop
 
             ' This is empty when there is no hash instruction or its text is blank.
-            If Schema = "" Then
+            If hashDegeri = "" Then
                 MsgBox("HASH DEĞERİ HATALI VEYA EKSİK OLDUĞU İÇİN İŞLEME DEVAM EDİLEMİYOR")
                 Return False
             End If
@@ -267,9 +259,6 @@ Public Class XML_Kontrol
             strXML.Append("Tarih=""" & Now.Year.ToString & "-" & Now.Month.ToString.PadLeft(2, "0"c) & "-" & Now.Day.ToString.PadLeft(2, "0"c) & " " & Now.Hour.ToString.PadLeft(2, "0"c) & ":" & Now.Minute.ToString.PadLeft(2, "0"c) & ":" & Now.Second.ToString.PadLeft(2, "0"c) & """ ")
             strXML.Append("GonderenProgram=""JGNK_XML"" ")
             strXML.Append("GonderenProgramVersiyon=""" + Giris.GetConfigValue("etkSurumNo.Text") + """>")
-
-            'Varsayılan olarak toplanan giriş sayısı sıfır...
-            Dim IslemSonucu As Integer = 0
 
             ' An empty Kisi table yields a Konaklama element with no Kisi children.
             For Each drow As vkKBS.KisiRow In pDs.Kisi.Rows

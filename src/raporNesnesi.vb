@@ -140,8 +140,7 @@ Public Class Cachedrapor
     ''' Always returns Nothing, so no per-request key is built here.
     ''' </summary>
     Public Overridable Function GetCustomizedCacheKey(ByVal request As CrystalDecisions.Shared.RequestContext) As String Implements CrystalDecisions.ReportSource.ICachedReport.GetCustomizedCacheKey
-        Dim key As String = Nothing
-        Return key
+        Return Nothing
     End Function
 
 End Class
