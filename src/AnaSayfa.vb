@@ -24,21 +24,21 @@ Public Class AnaSayfa
         If Giris.glbTesisKodu.Trim.Length > 0 Then
             Giris.PDOSYAGONDER.ShowDialog("XML")
         Else
-            MsgBox("Tesis Kodu Tanımlı Değil!!" & Chr(13) & "'Bilgi Değişikliği' altındaki 'Tesis Kodu' menüsünden Tesis Kodunuzu Tanımlanyınız.!!")
+            MsgBox("Tesis Kodu Tanımlı Değil!!" & ControlChars.Cr & "'Bilgi Değişikliği' altındaki 'Tesis Kodu' menüsünden Tesis Kodunuzu Tanımlanyınız.!!")
         End If
     End Sub
     Private Sub menuXLS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuXLS.Click
         If Giris.glbTesisKodu.Trim.Length > 0 Then
             Giris.PDOSYAGONDER.ShowDialog("XLS")
         Else
-            MsgBox("Tesis Kodu Tanımlı Değil!!" & Chr(13) & "'Bilgi Değişikliği' altındaki 'Tesis Kodu' menüsünden Tesis Kodunuzu Tanımlanyınız.!!")
+            MsgBox("Tesis Kodu Tanımlı Değil!!" & ControlChars.Cr & "'Bilgi Değişikliği' altındaki 'Tesis Kodu' menüsünden Tesis Kodunuzu Tanımlanyınız.!!")
         End If
     End Sub
     Private Sub menuManuel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles menuManuel.Click
         If Giris.glbTesisKodu.Trim.Length > 0 Then
             Giris.PKAYITLISTE.ShowDialog()
         Else
-            MsgBox("Tesis Kodu Tanımlı Değil!!" & Chr(13) & "'Bilgi Değişikliği' altındaki 'Tesis Kodu' menüsünden Tesis Kodunuzu Tanımlanyınız.!!")
+            MsgBox("Tesis Kodu Tanımlı Değil!!" & ControlChars.Cr & "'Bilgi Değişikliği' altındaki 'Tesis Kodu' menüsünden Tesis Kodunuzu Tanımlanyınız.!!")
         End If
     End Sub
 
